@@ -1191,7 +1191,6 @@ Public Class MelteTec
                     MsgBox("Earlier, MelteTec started with error. Therefore, 'data.utg.bak' will not be updated. Your last good data file is in 'data.utg.bak'. To restore it, just delete 'data.utg' and then rename 'data.utg.bak' to 'data.utg'.", MsgBoxStyle.Exclamation, "MelteTec")
                 End If
                 MyDataSet.WriteXml(("data.utg"))
-                Application.Exit()
             Else
                 ' Delete file if there are no entries (e.g. File contained Error)
                 If File.Exists("data.utg") Then
