@@ -24,6 +24,7 @@ Public Class Session
     Public Function Start() As MelteTec
         Main = New MelteTec
         Main.Show()
+        Application.DoEvents()
         Return Main
     End Function
 
