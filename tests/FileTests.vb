@@ -8,22 +8,11 @@ Public Class FileTests
                            m.LblGrpClassStat1b.Text, m.LblGrpClassStat2b.Text, m.LblGrpClassStat3b.Text, m.LblGrpClassStat4b.Text, m.LblStatus.Text)
     End Function
 
-    ' Saves a report card of two courses, MAT101 with two records and ENG with none.
-    Private Shared Sub SaveTwoCourses(ByVal s As Session)
-        s.Start()
-        s.Course("MAT101", "Calculus")
-        s.Course("ENG", "English")
-        s.Grid.CurrentRowIndex = 0
-        s.Main.BtnToCourse.PerformClick()
-        s.Record("A1", 8, 10, 20, 70)
-        s.Record("A2", 6, 10, 10)
-        s.Main.BtnBackMain.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub CloseSavesAndTheNextStartReadsItBack()
         Using s As New Session
-            SaveTwoCourses(s)
+            s.EnterTwoRecords()
+            s.Main.BtnBackMain.PerformClick()
             Dim before As String = Figures(s)
             s.Main.Close()
             Assert.True(File.Exists("data.utg"))
@@ -60,7 +49,8 @@ Public Class FileTests
     <Fact>
     Public Sub ArchiveMovesDataUtgAwayAndEmptiesTheTables()
         Using s As New Session
-            SaveTwoCourses(s)
+            s.EnterTwoRecords()
+            s.Main.BtnBackMain.PerformClick()
             s.Main.Close()
             Dim saved As String = File.ReadAllText("data.utg")
 

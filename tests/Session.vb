@@ -58,6 +58,17 @@ Public Class Session
         Return Add(name, mark, outOf, Nothing, weight, classAvg)
     End Function
 
+    ' Opens MAT101 and enters 8/10 at weight 20 with a class average of 70, and 6/10 at weight 10.
+    Public Sub EnterTwoRecords()
+        Start()
+        Course("MAT101", "Calculus")
+        Course("ENG", "English")
+        Grid.CurrentRowIndex = 0
+        Main.BtnToCourse.PerformClick()
+        Record("A1", 8, 10, 20, 70)
+        Record("A2", 6, 10, 10)
+    End Sub
+
     ' The Delete key pressed in the grid with the given row selected.
     Public Function PressDelete(ByVal rowIndex As Integer) As Boolean
         Grid.CurrentRowIndex = rowIndex
