@@ -82,7 +82,7 @@ Public Class Forecast
         If Me.Opacity = 0 Then
             Me.TimerFadeOut.Enabled = False
             Me.TimerFadeOut.Dispose()
-            Me.Visible = False
+            Me.Close()
             Me.Dispose()
             Exit Sub
         Else

@@ -30,8 +30,8 @@ Public Class Target
         If Me.Opacity = 0.0 Then
             TimerFadeOut.Enabled = False
             TimerFadeOut.Dispose()
-            Me.Visible = False
-            ' Hidden first, then disposed.
+            Me.Close()
+            ' Closed first, which ends ShowDialog and enables the main window again, then disposed.
             Me.Dispose()
         Else
             Me.Opacity = Me.Opacity - 0.1

@@ -98,11 +98,14 @@ Public Class RecordTests
             Dim forecast As Forecast = CType(s.Dialog, Forecast)
             Assert.Equal(73.333, CSng(forecast.LblCurMark.Text.TrimEnd("%"c)), 2)
             Assert.Equal("70", forecast.TxtPreWt.Text)
+            ' Ok fades the dialog out, disposes it and gives the main window back.
+            Assert.True(forecast.IsDisposed AndAlso s.Main.Enabled)
 
             s.Main.BtnTarget.PerformClick()
             Dim target As Target = CType(s.Dialog, Target)
             Assert.Equal(73.333, CSng(target.TxtTarMark.Text), 2)
             Assert.Equal("70", target.TxtTarWt.Text)
+            Assert.True(target.IsDisposed AndAlso s.Main.Enabled)
         End Using
     End Sub
 

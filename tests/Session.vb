@@ -2,8 +2,9 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' Runs MelteTec in a new working folder, as its users start it, and answers its message boxes
-''' and dialogs from a timer that ticks inside their own message loops.
+''' Runs MelteTec in a new working folder, as its users start it, and answers its message boxes,
+''' and presses Ok on a Forecast or Target dialog once it has faded in, from a timer that ticks
+''' inside their own message loops.
 ''' </summary>
 Public Class Session
     Implements IDisposable
@@ -101,9 +102,9 @@ Public Class Session
                         Exit Sub
                     End If
                 Next
-            ElseIf open.Modal Then
+            ElseIf open.Modal AndAlso open.Opacity = 1 AndAlso Dialog IsNot open Then
                 Dialog = open
-                open.Close()
+                CType(open.Controls("BtnOk"), Button).PerformClick()
                 Exit Sub
             End If
         Next
