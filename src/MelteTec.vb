@@ -904,11 +904,12 @@ Public Class MelteTec
         IsMainTable = False
 
         ' Switching the DataSource reuses the course style whose MappingName matches this table's
-        ' name.
+        ' name. The grid is made writable first, since Mono's grid decides at binding whether it
+        ' shows the row for a new record.
+        DataGrid.ReadOnly = False
         DataGrid.DataSource = NewTable
         DataGrid.CaptionText = NewTable.TableName
         DataGrid.CaptionBackColor = Color.Firebrick
-        DataGrid.ReadOnly = False
 
         CrsGrpStatUpdate(NewTable.Namespace, False)
     End Sub

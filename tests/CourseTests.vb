@@ -117,8 +117,7 @@ Public Class CourseTests
                 s.Main.BtnBackMain.PerformClick()
             Next
 
-            Dim picture As New Bitmap(s.Grid.Width, s.Grid.Height)
-            s.Grid.DrawToBitmap(picture, New Rectangle(Point.Empty, picture.Size))
+            Dim picture As Bitmap = s.Picture()
             Dim rightEdge = Function(row As Integer, column As Integer)
                                 Dim cell As Rectangle = s.Grid.GetCellBounds(row, column)
                                 Return picture.GetPixel(cell.Right - 3, cell.Top + cell.Height \ 2)

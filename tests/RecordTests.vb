@@ -21,6 +21,9 @@ Public Class RecordTests
             s.ClickCell(0, 0)
             Assert.Equal("MAT101 - Calculus", s.Grid.CaptionText)
             Assert.Equal(0, s.Shown.Rows.Count)
+            ' The grid shows a row for a new record, although the report card was locked.
+            Dim newRecord As Rectangle = s.Grid.GetCellBounds(0, 0)
+            Assert.Equal(Color.White.ToArgb(), s.Picture().GetPixel(newRecord.Right - 3, newRecord.Top + 3).ToArgb())
         End Using
     End Sub
 

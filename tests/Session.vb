@@ -83,6 +83,13 @@ Public Class Session
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, bounds.X + 3, bounds.Y + 3, 0)})
     End Sub
 
+    ' The grid as it is drawn on the screen.
+    Public Function Picture() As Bitmap
+        Dim drawn As New Bitmap(Grid.Width, Grid.Height)
+        Grid.DrawToBitmap(drawn, New Rectangle(Point.Empty, drawn.Size))
+        Return drawn
+    End Function
+
     ' Pumps messages until the condition holds or the seconds run out.
     Public Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 10)
         Dim deadline As Date = Now.AddSeconds(seconds)
