@@ -475,9 +475,10 @@ Public Class MelteTec
         If IsMainTable = True Then
             Dim temptable As DataTable
 
-            ' Remove table
+            ' Remove table, and its style, so that the styles stay in the tables' order
             temptable = FindTable(e.Row(COL_NS))
             Try
+                If temptable Is Nothing = False Then DataGrid.TableStyles.Remove(DataGrid.TableStyles(temptable.TableName))
                 If temptable Is Nothing = False Then MyDataSet.Tables.Remove(temptable)
             Catch
             End Try

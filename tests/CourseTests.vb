@@ -33,13 +33,19 @@ Public Class CourseTests
     End Sub
 
     <Fact>
-    Public Sub RenamingACourseRenamesItsTable()
+    Public Sub RenamingACourseRenamesItsTableAndStyle()
         Using s As New Session
             s.Start()
             Dim course As DataRow = s.Course("MAT101", "Calculus")
+            s.Course("PHY", "Physics")
             course("Name") = "Algebra"
             Assert.Equal("MAT101 - Algebra", s.Shown.DataSet.Tables(1).TableName)
-            Assert.True(s.Grid.TableStyles.Contains("MAT101 - Algebra"))
+
+            ' After a course is deleted, each other course keeps its own style.
+            Dim english As DataRow = s.Course("ENG", "English")
+            s.PressDelete(0)
+            english("Name") = "Literature"
+            Assert.Equal({"Report Card:", "PHY - Physics", "ENG - Literature"}, s.Grid.TableStyles.Cast(Of DataGridTableStyle).Select(Function(t) t.MappingName))
         End Using
     End Sub
 
