@@ -478,8 +478,10 @@ Public Class MelteTec
             ' Remove table, and its style, so that the styles stay in the tables' order
             temptable = FindTable(e.Row(COL_NS))
             Try
-                If temptable Is Nothing = False Then DataGrid.TableStyles.Remove(DataGrid.TableStyles(temptable.TableName))
-                If temptable Is Nothing = False Then MyDataSet.Tables.Remove(temptable)
+                If temptable Is Nothing = False Then
+                    DataGrid.TableStyles.Remove(DataGrid.TableStyles(temptable.TableName))
+                    MyDataSet.Tables.Remove(temptable)
+                End If
             Catch
             End Try
         End If
