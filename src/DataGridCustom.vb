@@ -1,23 +1,22 @@
 Public Class DataGridCustom : Inherits DataGrid
 
-    Private Const WM_KEYDOWN = &H100
-
-    Public Overrides Function PreProcessMessage(ByRef msg As System.Windows.Forms.Message) As Boolean
+    Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
 
         ' Keep only the key code bits for the comparison.
-        Dim keyPressed As Keys = msg.WParam.ToInt32 And Keys.KeyCode
+        Dim keyPressed As Keys = keyData And Keys.KeyCode
 
-        If msg.Msg = WM_KEYDOWN And keyPressed = Keys.Delete _
+        ' Only a Delete on a selected row deletes rows; one inside a cell's text deletes a character.
+        If keyPressed = Keys.Delete And Me.IsSelected(Me.CurrentRowIndex) _
             And Not Me.ReadOnly Then
             If MsgBox("Are you sure you want to delete the selected row(s)?", vbYesNo + _
                 vbQuestion, "MelteTec") = vbNo Then
                 ' Returning True marks the key as handled, so the grid never receives the Delete.
                 Return True
             Else
-                Return MyBase.PreProcessMessage(msg)
+                Return MyBase.ProcessDialogKey(keyData)
             End If
         Else
-            Return MyBase.PreProcessMessage(msg)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
 
     End Function

@@ -57,6 +57,12 @@ Public Class CourseTests
             s.Main.ChkMainUnlock.Checked = True
             Assert.StartsWith("Average Mark: 73.33", s.Main.LblStatus.Text)
 
+            ' A Delete while a cell is being edited asks nothing and keeps every row.
+            s.ClickCell(0, 0)
+            s.PressDelete()
+            Assert.Empty(s.Said)
+            Assert.Equal(2, s.Shown.Rows.Count)
+
             s.Answer = "No"
             Assert.True(s.PressDelete(0))
             Assert.Equal({"Are you sure you want to delete the selected row(s)?"}, s.Said)

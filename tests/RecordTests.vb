@@ -68,6 +68,7 @@ Public Class RecordTests
         Using s As New Session
             s.EnterTwoRecords()
             s.PressDelete(1)
+            Assert.Equal({"Are you sure you want to delete the selected row(s)?"}, s.Said)
             Assert.Equal({"80", "A-", "3.7", "0", "70", "1", "20"}, CourseFigures(s.Main))
             Assert.Equal(80.0F, s.Shown.DataSet.Tables(0).Rows(0)("% Mark"))
         End Using

@@ -70,17 +70,26 @@ Public Class Session
         Record("A2", 6, 10, 10)
     End Sub
 
-    ' The Delete key pressed in the grid with the given row selected.
+    ' The Delete key after a click on the row's header, handed on as Mono's message loop does.
     Public Function PressDelete(ByVal rowIndex As Integer) As Boolean
-        Grid.CurrentRowIndex = rowIndex
-        Grid.Select(rowIndex)
-        Return Grid.PreProcessMessage(Message.Create(Grid.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero))
+        MouseDown(rowIndex, 0, -4)
+        Return PressDelete()
+    End Function
+
+    ' The Delete key handed to the control that has the focus.
+    Public Function PressDelete() As Boolean
+        Return Main.ActiveControl.PreProcessControlMessage(Message.Create(Main.ActiveControl.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)) = PreProcessControlState.MessageProcessed
     End Function
 
     ' A left click on a cell of the grid.
     Public Sub ClickCell(ByVal rowIndex As Integer, ByVal column As Integer)
+        MouseDown(rowIndex, column, 3)
+    End Sub
+
+    ' A left mouse-down at the given distance right of a cell's left edge; a negative one is in the row's header.
+    Private Sub MouseDown(ByVal rowIndex As Integer, ByVal column As Integer, ByVal x As Integer)
         Dim bounds As Rectangle = Grid.GetCellBounds(rowIndex, column)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, bounds.X + 3, bounds.Y + 3, 0)})
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, bounds.X + x, bounds.Y + 3, 0)})
     End Sub
 
     ' The grid as it is drawn on the screen.
