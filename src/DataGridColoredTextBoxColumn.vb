@@ -6,6 +6,8 @@ Public Class DataGridColoredTextBoxColumn : Inherits DataGridTextBoxColumn
 
     Protected Overrides Sub Paint(ByVal g As System.Drawing.Graphics, ByVal bounds As System.Drawing.Rectangle, ByVal source As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As System.Drawing.Brush, ByVal foreBrush As System.Drawing.Brush, ByVal alignToRight As Boolean)
         Dim val As Object
+        ' The brushes passed in belong to the grid; any made below are disposed after painting.
+        Dim givenBack As Brush = backBrush, givenFore As Brush = foreBrush
 
         ' A value CInt cannot convert throws here, and the Finally still paints the cell with the
         ' brushes passed in.
@@ -74,6 +76,8 @@ Public Class DataGridColoredTextBoxColumn : Inherits DataGridTextBoxColumn
         Finally
 
             MyBase.Paint(g, bounds, source, rowNum, backBrush, foreBrush, alignToRight)
+            If backBrush IsNot givenBack Then backBrush.Dispose()
+            If foreBrush IsNot givenFore Then foreBrush.Dispose()
 
         End Try
 

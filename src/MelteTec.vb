@@ -132,7 +132,10 @@ Public Class MelteTec
                 MsgBox("Error reading 'data.utg'. You may have modified 'data.utg' externally. If so, please close MelteTec, undo your modifications, and restart MelteTec. You will likely encounter errors if you continue this session of MelteTec.", MsgBoxStyle.Critical, "MelteTec")
                 StartWithError = True
             End Try
-        Else
+        End If
+        ' A file that could not be read leaves MainTable without columns, so it is built as for a
+        ' new report card.
+        If MainTable.Columns.Count = 0 Then
             MainTable.Columns.Add("Code", GetType(String))
             MainTable.Columns.Add("Name", GetType(String))
             MainTable.Columns.Add("% Mark", GetType(Single))
@@ -1178,7 +1181,8 @@ Public Class MelteTec
     ''' Each course table gets a placeholder row before writing, so empty courses survive the save.
     ''' The old file is copied to data.utg.bak only when the session started without a read error,
     ''' so a bad session does not overwrite the last good backup. With no courses, data.utg is
-    ''' deleted instead of written.
+    ''' deleted instead of written, unless the session started with an error: a file that could not
+    ''' be read stays for the user to mend.
     ''' </summary>
     Private Sub MelteTec_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' EXIT and SAVE FILE:
@@ -1196,8 +1200,8 @@ Public Class MelteTec
                 End If
                 MyDataSet.WriteXml(("data.utg"))
             Else
-                ' Delete file if there are no entries (e.g. File contained Error)
-                If File.Exists("data.utg") Then
+                ' Delete file if there are no entries
+                If File.Exists("data.utg") And StartWithError = False Then
                     File.Delete("data.utg")
                 End If
             End If
@@ -1318,11 +1322,12 @@ Public Class MelteTec
 
     ''' <summary>
     ''' The archive copy is named by month-day-year and overwrites an archive made the same day.
-    ''' Clear empties the rows of every table but keeps the tables themselves.
+    ''' Clear empties the rows of every table; the course tables are then removed.
     ''' </summary>
     Private Sub BtnArchive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnArchive.Click
         ' Archive button clicked
         Dim ArchiveFileName As String
+        Dim i As Integer
         Try
             If MsgBox("Are you sure you want to remove all records? If YES, 'data.utg' will be renamed and moved into a folder named 'Archive'. NOTE: Perform this task when a new term/session starts.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "MelteTec") = MsgBoxResult.Yes Then
                 ' Create 'Archive' directory if it does not exist
@@ -1336,6 +1341,12 @@ Public Class MelteTec
 
                     ' Now, delete all the information from the dataset
                     MyDataSet.Clear()
+                    ' Remove the course tables and their styles, as RowDeleting does, so that new
+                    ' courses' tables again follow the report card's rows
+                    For i = MyDataSet.Tables.Count - 1 To 1 Step -1
+                        DataGrid.TableStyles.Remove(DataGrid.TableStyles(MyDataSet.Tables(i).TableName))
+                        MyDataSet.Tables.RemoveAt(i)
+                    Next
                 Else
                     MsgBox("Unable to remove records because 'data.utg' does not exist. It will be automatically created after you enter course information and close MelteTec.", MsgBoxStyle.Exclamation, "MelteTec")
                 End If

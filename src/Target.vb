@@ -44,7 +44,9 @@ Public Class Target
         Try
             ' Needed mark = (target × (w + CurWt) − CurMark × CurWt) / w. Example: CurMark 70,
             ' CurWt 40, target 75, w 60 gives (7500 − 2800) / 60 ≈ 78.33. Empty or non-numeric
-            ' text makes CSng throw, so N/A shows.
+            ' text makes CSng throw, so N/A shows. Single division by a weight of 0 gives Infinity
+            ' or NaN instead of an error, so that weight throws here.
+            If CSng(TxtTarWt.Text) = 0 Then Throw New DivideByZeroException
             LblNeedMark.Text = ((CSng(TxtTarMark.Text) * (CSng(TxtTarWt.Text) + CurWt) - CurMark * CurWt) / CSng(TxtTarWt.Text))
             LblNeedMark.Text = LblNeedMark.Text & "%"
         Catch
@@ -62,6 +64,7 @@ Public Class Target
 
     Private Sub TxtTarWt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtTarWt.TextChanged
         Try
+            If CSng(TxtTarWt.Text) = 0 Then Throw New DivideByZeroException
             LblNeedMark.Text = ((CSng(TxtTarMark.Text) * (CSng(TxtTarWt.Text) + CurWt) - CurMark * CurWt) / CSng(TxtTarWt.Text))
             LblNeedMark.Text = LblNeedMark.Text & "%"
         Catch

@@ -39,6 +39,8 @@ Public Class FileTests
             File.WriteAllText("data.utg.bak", "last good")
             s.Start()
             Assert.StartsWith("Error reading 'data.utg'.", s.Said(0))
+            Assert.Equal("Report Card:", s.Shown.TableName)
+            Assert.Equal(10, s.Shown.Columns.Count)
 
             s.Main.Close()
             Assert.Equal("<MyDataSet><broken", File.ReadAllText("data.utg"))
@@ -62,7 +64,15 @@ Public Class FileTests
             Dim today As Date = Date.Today
             Assert.Equal(saved, File.ReadAllText(Path.Combine("Archive", "data(" & today.Month & "-" & today.Day & "-" & today.Year & ").utg")))
             Assert.False(File.Exists("data.utg"))
-            Assert.All(s.Shown.DataSet.Tables.Cast(Of DataTable), Sub(t) Assert.Equal(0, t.Rows.Count))
+            Assert.Equal(0, s.Shown.Rows.Count)
+            Assert.Equal(1, s.Shown.DataSet.Tables.Count)
+
+            ' A course added after the archive keeps its own table through a save.
+            s.Course("PHY", "Physics")
+            s.Main.Close()
+            s.Start()
+            Assert.Equal({"Report Card:", "PHY - Physics"}, s.Shown.DataSet.Tables.Cast(Of DataTable).Select(Function(t) t.TableName))
+            Assert.Equal(0, s.Shown.DataSet.Tables(1).Rows.Count)
         End Using
     End Sub
 
