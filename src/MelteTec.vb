@@ -151,18 +151,18 @@ Public Class MelteTec
 
         ' -1 marks "no mark yet". The statistics skip rows with a negative mark or a class mark of
         ' -1, and ConvToGrade turns -1 into "N/A".
-        MainTable.Columns(2).DefaultValue = -1
-        MainTable.Columns(3).DefaultValue = "N/A"
-        MainTable.Columns(4).DefaultValue = -1
-        MainTable.Columns(5).DefaultValue = 0
-        MainTable.Columns(6).DefaultValue = 0
-        MainTable.Columns(7).DefaultValue = -1
+        MainTable.Columns(COL_MARK).DefaultValue = -1
+        MainTable.Columns(COL_GRADE).DefaultValue = "N/A"
+        MainTable.Columns(COL_GPA).DefaultValue = -1
+        MainTable.Columns(COL_COMP).DefaultValue = 0
+        MainTable.Columns(COL_REC).DefaultValue = 0
+        MainTable.Columns(COL_CLSMARK).DefaultValue = -1
 
         ' Setup the course code column
         MainTable.Columns(COL_CODE).Unique = True
 
         ' Set all the columns except course code & course name to read-only
-        For i = 2 To 7
+        For i = COL_MARK To COL_CLSMARK
             MainTable.Columns(i).ReadOnly = True
         Next
 
@@ -204,11 +204,11 @@ Public Class MelteTec
             Dim CrsTableStyle As DataGridTableStyle = New DataGridTableStyle
 
             ' Setup the course code column
-            MyDataSet.Tables(i).Columns(0).Unique = True
+            MyDataSet.Tables(i).Columns(CCOL_NAME).Unique = True
 
             CrsTableStyle.MappingName = MyDataSet.Tables(i).TableName
             ' Add each column to new course table style
-            For j = 0 To 6
+            For j = CCOL_NAME To CCOL_DATE
                 ' Create and add new column
                 MyColStyle = New DataGridColoredTextBoxColumn
                 MyColStyle.HeaderText = MyDataSet.Tables(i).Columns(j).ColumnName
@@ -537,8 +537,8 @@ Public Class MelteTec
             If IsMainLock = False Then ' Unlocked, can edit
                 ' If trying to access the read-only columns, bump to the
                 ' Web column
-                If DataGrid.CurrentCell.ColumnNumber >= 2 And _
-                DataGrid.CurrentCell.ColumnNumber <= 7 Then
+                If DataGrid.CurrentCell.ColumnNumber >= COL_MARK And _
+                DataGrid.CurrentCell.ColumnNumber <= COL_CLSMARK Then
                     DataGrid.CurrentCell = New DataGridCell(DataGrid.CurrentCell.RowNumber, COL_WEBSITE)
                 ElseIf DataGrid.CurrentCell.ColumnNumber = COL_NS Then
                     ' if trying to access Namespace column, bump to next row
@@ -632,7 +632,7 @@ Public Class MelteTec
 
         ' Show the grade columns
         DataGrid.TableStyles(0).GridColumnStyles(COL_NAME).Width = 0
-        DataGrid.TableStyles(0).GridColumnStyles(COL_MARK).Width = 57
+        DataGrid.TableStyles(0).GridColumnStyles(COL_MARK).Width = COLW_MARK
         DataGrid.TableStyles(0).GridColumnStyles(COL_GRADE).Width = COLW_GRADE
         DataGrid.TableStyles(0).GridColumnStyles(COL_GPA).Width = COLW_GPA
         DataGrid.TableStyles(0).GridColumnStyles(COL_COMP).Width = COLW_COMP
@@ -823,9 +823,9 @@ Public Class MelteTec
         CrsTable.Columns.Add(("% Class Avg"), GetType(Single))
         CrsTable.Columns.Add(("Date Added"), GetType(Date))
 
-        CrsTable.Columns(0).Unique = True
+        CrsTable.Columns(CCOL_NAME).Unique = True
         ' % Mark is an expression column computed from Mark and Out Of.
-        CrsTable.Columns(3).Expression = "100 * Mark / [Out Of]"
+        CrsTable.Columns(CCOL_MARK).Expression = "100 * Mark / [Out Of]"
 
         ' set NS
         CrsTable.Namespace = CStr(newNS)
@@ -835,7 +835,7 @@ Public Class MelteTec
         CrsTableStyle.MappingName = CrsTable.TableName
 
         ' Add each column
-        For i = 0 To 6
+        For i = CCOL_NAME To CCOL_DATE
             ' Create and add new column
             MyColStyle = New DataGridColoredTextBoxColumn
             MyColStyle.HeaderText = CrsTable.Columns(i).ColumnName
@@ -871,13 +871,13 @@ Public Class MelteTec
         Dim newrow As DataRow
         If myDataTable.Rows.Count = 0 Then
             newrow = myDataTable.NewRow
-            newrow(0) = "Click here to add a new record"
-            newrow(1) = -999
-            newrow(2) = 1
-            newrow(3) = -99900
-            newrow(4) = -999
-            newrow(5) = -999
-            newrow(6) = Date.Today
+            newrow(CCOL_NAME) = "Click here to add a new record"
+            newrow(CCOL_NMARK) = -999
+            newrow(CCOL_DMARK) = 1
+            newrow(CCOL_MARK) = -99900
+            newrow(CCOL_WEIGHT) = -999
+            newrow(CCOL_CLSMARK) = -999
+            newrow(CCOL_DATE) = Date.Today
             myDataTable.Rows.Add(newrow)
         End If
     End Sub
@@ -890,10 +890,10 @@ Public Class MelteTec
     Private Sub DelDummyRow(ByVal myDataTable As DataTable)
         ' remove the dummy row if everything matches
         Try
-            If (myDataTable.Rows(0)(0) = "Click here to add a new record") And _
-            (myDataTable.Rows(0)(1) = -999) And (myDataTable.Rows(0)(3) = -99900) And _
-            (myDataTable.Rows(0)(4) = -999) And _
-            (myDataTable.Rows(0)(5) = -999) Then
+            If (myDataTable.Rows(0)(CCOL_NAME) = "Click here to add a new record") And _
+            (myDataTable.Rows(0)(CCOL_NMARK) = -999) And (myDataTable.Rows(0)(CCOL_MARK) = -99900) And _
+            (myDataTable.Rows(0)(CCOL_WEIGHT) = -999) And _
+            (myDataTable.Rows(0)(CCOL_CLSMARK) = -999) Then
                 myDataTable.Rows.RemoveAt(0)
             End If
         Catch
