@@ -102,7 +102,8 @@ Public Class Forecast
                 ' This is the weighted mean of the current and predicted marks. For example, 80%
                 ' over weight 60 and 90% over weight 40 gives (4800 + 3600) / 100 = 84.
                 LblFutMark.Text = (CurMark * CurWt + CSng(TxtPreMark.Text) * CSng(TxtPreWt.Text)) / (CurWt + CSng(TxtPreWt.Text))
-            Else : LblFutMark.Text = "N/A"
+            Else
+                LblFutMark.Text = "N/A"
             End If
 
             If CurNumCrs <> 0 Then

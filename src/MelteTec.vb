@@ -17,7 +17,6 @@ Public Class MelteTec
     Private IsMainTable As Boolean
     Private MainTable As DataTable
     Private MyDataSet As DataSet
-    Private MyGridTableStyle As DataGridTableStyle
     Private DataGrid As DataGridCustom
     Private StartWithError As Boolean = False
 
@@ -565,10 +564,9 @@ Public Class MelteTec
     ''' table.
     ''' </summary>
     Private Sub DataGridMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
-        Dim MyPoint As New Point(e.X, e.Y)
         Dim MyHtt As System.Windows.Forms.DataGrid.HitTestInfo
 
-        MyHtt = DataGrid.HitTest(CType(MyPoint, Point))
+        MyHtt = DataGrid.HitTest(e.X, e.Y)
         If IsMainLock = True And IsMainTable = True Then
             If MyHtt.Type = System.Windows.Forms.DataGrid.HitTestType.Cell Then
                 DataGrid.CurrentCell = New DataGridCell(MyHtt.Row, MyHtt.Column)
@@ -815,13 +813,13 @@ Public Class MelteTec
         Dim MyColStyle As DataGridColoredTextBoxColumn
         Dim i As Integer
 
-        CrsTable.Columns.Add(("Assignment/Test Name"), GetType(String))
-        CrsTable.Columns.Add(("Mark"), GetType(Single))
-        CrsTable.Columns.Add(("Out Of"), GetType(Single))
-        CrsTable.Columns.Add(("% Mark"), GetType(Single))
-        CrsTable.Columns.Add(("% Weight"), GetType(Single))
-        CrsTable.Columns.Add(("% Class Avg"), GetType(Single))
-        CrsTable.Columns.Add(("Date Added"), GetType(Date))
+        CrsTable.Columns.Add("Assignment/Test Name", GetType(String))
+        CrsTable.Columns.Add("Mark", GetType(Single))
+        CrsTable.Columns.Add("Out Of", GetType(Single))
+        CrsTable.Columns.Add("% Mark", GetType(Single))
+        CrsTable.Columns.Add("% Weight", GetType(Single))
+        CrsTable.Columns.Add("% Class Avg", GetType(Single))
+        CrsTable.Columns.Add("Date Added", GetType(Date))
 
         CrsTable.Columns(CCOL_NAME).Unique = True
         ' % Mark is an expression column computed from Mark and Out Of.
@@ -943,7 +941,7 @@ Public Class MelteTec
     ''' </summary>
     Private Sub CrsGrpStatUpdate(ByVal TableNS As Integer, ByVal AddedNewRow As Boolean)
         ' Update table's groupstat and statusbar: LblGrpYourStat1a/b 2/3/4, LblGrpClassStat1a/b 2/3/4, LblStatus
-        Dim numAssign As Integer = (FindTable(TableNS)).Rows.Count
+        Dim numAssign As Integer = FindTable(TableNS).Rows.Count
         Dim myMark As Single, TotalWeight As Single, NumRecords As Single, SDeviation As Single
         Dim Avg As Single, ClassAvg As Single, ClassWeight As Single, AvgMark As Single
         Dim Grade As String, GradeGPA As Single
@@ -962,7 +960,7 @@ Public Class MelteTec
         For i = 0 To MainTable.Rows.Count - 1
             ' Finds the main row whose NS matches this course. GetI stays 0 if none matches.
             If MainTable.Rows(i)(COL_NS) = TableNS Then
-                GetI = CInt(i)
+                GetI = i
                 Exit For
             End If
         Next
@@ -1050,7 +1048,7 @@ Public Class MelteTec
             LblGrpYourStat4a.Text = "Standard Deviation: "
 
             LblGrpYourStat1b.Text = CStr(Avg)
-            LblGrpYourStat2b.Text = CStr(Grade)
+            LblGrpYourStat2b.Text = Grade
             LblGrpYourStat3b.Text = CStr(GradeGPA)
             LblGrpYourStat4b.Text = CStr(SDeviation)
 
@@ -1068,7 +1066,7 @@ Public Class MelteTec
                 MainTable.Columns(i).ReadOnly = False
             Next
             MainTable.Rows(GetI)(COL_MARK) = Avg
-            MainTable.Rows(GetI)(COL_GRADE) = CStr(Grade)
+            MainTable.Rows(GetI)(COL_GRADE) = Grade
             MainTable.Rows(GetI)(COL_GPA) = GradeGPA
             MainTable.Rows(GetI)(COL_COMP) = TotalWeight
             MainTable.Rows(GetI)(COL_REC) = NumRecords
@@ -1076,7 +1074,7 @@ Public Class MelteTec
             If ClassAvg = 0 Then
                 ClassAvg = -1
             End If
-            MainTable.Rows(GetI)(COL_CLSMARK) = CSng(ClassAvg)
+            MainTable.Rows(GetI)(COL_CLSMARK) = ClassAvg
         Else
             ' Your course stats
             LblGrpYourStat1a.Text = "Course Mark %: "
@@ -1114,7 +1112,7 @@ Public Class MelteTec
         ' Statusbar, and GRADE is > 0
         If Avg >= 0 Then
             ' statusbar
-            Dim numCrs As Object = MyDataSet.Tables(0).Rows.Count
+            Dim numCrs As Integer = MyDataSet.Tables(0).Rows.Count
             ' Static, so it keeps the count of courses with records between calls; -1 marks that
             ' no count has been taken yet.
             Static SavednumberBack As Integer = -1
@@ -1127,7 +1125,7 @@ Public Class MelteTec
 
             If SavednumberBack = -1 Then
                 ' Get back original number of courses
-                SavednumberBack = CInt(numCrs)
+                SavednumberBack = numCrs
             End If
 
             If numCrs > 0 Then
@@ -1159,7 +1157,7 @@ Public Class MelteTec
                 CMark = Avg
                 CWt = TotalWeight
                 CAvgMark = Newavg
-                CNumCrs = CInt(numCrs)
+                CNumCrs = numCrs
             Else
                 LblStatus.Text = "Average Mark: N/A             "
                 CWt = 0
@@ -1167,7 +1165,7 @@ Public Class MelteTec
                 CAvgMark = 0
                 CMark = 0
             End If
-            SavednumberBack = CInt(numCrs)
+            SavednumberBack = numCrs
         Else
             LblStatus.Text = "Average Mark: N/A             "
             CWt = 0
@@ -1198,7 +1196,7 @@ Public Class MelteTec
                 ElseIf File.Exists("data.utg.bak") And StartWithError = True Then
                     MsgBox("Earlier, MelteTec started with error. Therefore, 'data.utg.bak' will not be updated. Your last good data file is in 'data.utg.bak'. To restore it, just delete 'data.utg' and then rename 'data.utg.bak' to 'data.utg'.", MsgBoxStyle.Exclamation, "MelteTec")
                 End If
-                MyDataSet.WriteXml(("data.utg"))
+                MyDataSet.WriteXml("data.utg")
             Else
                 ' Delete file if there are no entries
                 If File.Exists("data.utg") And StartWithError = False Then
