@@ -677,9 +677,9 @@ Public Class MelteTec
     ''' </summary>
     Private Sub MainGrpStatAndStatusUpdate()
         ' Update report card's groupstat and statusbar: LblGrpYourStat1a/b 2/3/4, LblGrpClassStat1a/b 2/3/4, LblStatus
-        Dim numAssign As Integer = MainTable.Rows.Count
+        Dim numCrs As Integer = MainTable.Rows.Count
         Dim Avg As Single, WAvg As Single, CAvg As Single, CWAvg As Single, AvgRecCnt As Single
-        Dim AvgGrade As Single, AvgCompPct As Single
+        Dim AvgGpa As Single, AvgCompPct As Single
         Dim Grade As String
         Dim i As Integer
         Dim numBlank As Integer
@@ -689,7 +689,7 @@ Public Class MelteTec
         CAvg = 0
         CWAvg = 0
         AvgRecCnt = 0
-        AvgGrade = 0
+        AvgGpa = 0
         AvgCompPct = 0
         numBlank = 0
 
@@ -698,12 +698,12 @@ Public Class MelteTec
         LblGrpClassStat4a.Visible = True
         LblGrpClassStat4b.Visible = True
 
-        For i = 0 To numAssign - 1
+        For i = 0 To numCrs - 1
             ' Ignore if mark is invalid
             CourseIgnored = False
             If DataGrid.Item(i, COL_MARK) < 0 Then
                 CourseIgnored = True
-                numAssign = numAssign - 1
+                numCrs = numCrs - 1
             End If
 
             ' Count blank class marks
@@ -724,12 +724,12 @@ Public Class MelteTec
 
                 AvgRecCnt = AvgRecCnt + DataGrid.Item(i, COL_REC) ' your total # of records
                 AvgCompPct = AvgCompPct + DataGrid.Item(i, COL_COMP) ' your total % completed
-                AvgGrade = AvgGrade + DataGrid.Item(i, COL_GPA) ' your total GPA (unweighted)
+                AvgGpa = AvgGpa + DataGrid.Item(i, COL_GPA) ' your total GPA (unweighted)
             End If
         Next
 
-        If numAssign > 0 Then
-            Avg = Avg / numAssign
+        If numCrs > 0 Then
+            Avg = Avg / numCrs
             ' If no course has any completion, the weighted averages show -1 rather than dividing
             ' by zero.
             If AvgCompPct <> 0 Then
@@ -740,7 +740,7 @@ Public Class MelteTec
                 CWAvg = -1
             End If
             Grade = ConvToGrade(Avg)
-            AvgGrade = AvgGrade / numAssign
+            AvgGpa = AvgGpa / numCrs
 
             ' The class average divides by the courses that have a class mark. When every one is
             ' blank it shows 0.
@@ -750,8 +750,8 @@ Public Class MelteTec
                 CAvg = 0
             End If
 
-            AvgRecCnt = AvgRecCnt / numAssign
-            AvgCompPct = AvgCompPct / numAssign
+            AvgRecCnt = AvgRecCnt / numCrs
+            AvgCompPct = AvgCompPct / numCrs
 
             ' Your own stats
             LblGrpYourStat1a.Text = "Avg Mark %: "
@@ -762,7 +762,7 @@ Public Class MelteTec
             LblGrpYourStat1b.Text = CStr(Avg)
             LblGrpYourStat2b.Text = CStr(WAvg)
             LblGrpYourStat3b.Text = Grade
-            LblGrpYourStat4b.Text = CStr(AvgGrade)
+            LblGrpYourStat4b.Text = CStr(AvgGpa)
 
             ' Class stats
             LblGrpClassStat1a.Text = "Class Avg Mark %: "
@@ -778,7 +778,7 @@ Public Class MelteTec
             ' Statusbar update
             LblStatus.Text = "Average Mark: " & Avg & "             "
         Else
-            ' If numAssign = 0
+            ' If numCrs = 0
             ' Your own stats
             LblGrpYourStat1a.Text = "Avg Mark %: "
             LblGrpYourStat2a.Text = "Weighted Avg Mark %: "
@@ -945,8 +945,8 @@ Public Class MelteTec
         Dim myMark As Single, TotalWeight As Single, NumRecords As Single, SDeviation As Single
         Dim Avg As Single, ClassAvg As Single, ClassWeight As Single, AvgMark As Single
         Dim Grade As String, GradeGPA As Single
-        Dim i As Integer, GetI As Integer
-        Dim CourseIgnored As Boolean
+        Dim i As Integer, MainRowIndex As Integer
+        Dim RecordIgnored As Boolean
 
         Avg = 0
         ClassAvg = 0
@@ -956,17 +956,18 @@ Public Class MelteTec
         AvgMark = 0
         SDeviation = 0
 
-        ' Get i for main table
+        ' Get the course's row in the main table
         For i = 0 To MainTable.Rows.Count - 1
-            ' Finds the main row whose NS matches this course. GetI stays 0 if none matches.
+            ' Finds the main row whose NS matches this course. MainRowIndex stays 0 if none
+            ' matches.
             If MainTable.Rows(i)(COL_NS) = TableNS Then
-                GetI = i
+                MainRowIndex = i
                 Exit For
             End If
         Next
 
         ' Get current course mark
-        myMark = CSng(MainTable.Rows(GetI)(COL_MARK))
+        myMark = CSng(MainTable.Rows(MainRowIndex)(COL_MARK))
 
         ' If the assignment added was new, correct NumRecords and numAssign
         If AddedNewRow = True Then
@@ -981,20 +982,20 @@ Public Class MelteTec
         ' Get total of achieved
         For i = 0 To numAssign - 1
             ' Ignore if Mark is invalid or total weight is invalid
-            CourseIgnored = False
+            RecordIgnored = False
             Try
                 If DataGrid.Item(i, CCOL_NMARK) < 0 OrElse _
                 DataGrid.Item(i, CCOL_DMARK) < 0 OrElse _
                 DataGrid.Item(i, CCOL_WEIGHT) < 0 Then
-                    CourseIgnored = True
+                    RecordIgnored = True
                     numAssign = numAssign - 1
                 End If
             Catch
-                CourseIgnored = True
+                RecordIgnored = True
                 numAssign = numAssign - 1
             End Try
 
-            If CourseIgnored = False Then
+            If RecordIgnored = False Then
                 Avg = Avg + DataGrid.Item(i, CCOL_MARK) * DataGrid.Item(i, CCOL_WEIGHT) ' my mark *weight
                 AvgMark = AvgMark + DataGrid.Item(i, CCOL_MARK)
 
@@ -1065,16 +1066,16 @@ Public Class MelteTec
             For i = COL_MARK To COL_CLSMARK
                 MainTable.Columns(i).ReadOnly = False
             Next
-            MainTable.Rows(GetI)(COL_MARK) = Avg
-            MainTable.Rows(GetI)(COL_GRADE) = Grade
-            MainTable.Rows(GetI)(COL_GPA) = GradeGPA
-            MainTable.Rows(GetI)(COL_COMP) = TotalWeight
-            MainTable.Rows(GetI)(COL_REC) = NumRecords
+            MainTable.Rows(MainRowIndex)(COL_MARK) = Avg
+            MainTable.Rows(MainRowIndex)(COL_GRADE) = Grade
+            MainTable.Rows(MainRowIndex)(COL_GPA) = GradeGPA
+            MainTable.Rows(MainRowIndex)(COL_COMP) = TotalWeight
+            MainTable.Rows(MainRowIndex)(COL_REC) = NumRecords
             ' A class average of exactly 0 is stored as -1, so the main table treats it as blank.
             If ClassAvg = 0 Then
                 ClassAvg = -1
             End If
-            MainTable.Rows(GetI)(COL_CLSMARK) = ClassAvg
+            MainTable.Rows(MainRowIndex)(COL_CLSMARK) = ClassAvg
         Else
             ' Your course stats
             LblGrpYourStat1a.Text = "Course Mark %: "
@@ -1101,12 +1102,12 @@ Public Class MelteTec
                 MainTable.Columns(i).ReadOnly = False
             Next
             ' With no valid records, the main row goes back to the "no mark" defaults.
-            MainTable.Rows(GetI)(COL_MARK) = -1
-            MainTable.Rows(GetI)(COL_GRADE) = "N/A"
-            MainTable.Rows(GetI)(COL_GPA) = -1
-            MainTable.Rows(GetI)(COL_COMP) = 0
-            MainTable.Rows(GetI)(COL_REC) = 0
-            MainTable.Rows(GetI)(COL_CLSMARK) = -1
+            MainTable.Rows(MainRowIndex)(COL_MARK) = -1
+            MainTable.Rows(MainRowIndex)(COL_GRADE) = "N/A"
+            MainTable.Rows(MainRowIndex)(COL_GPA) = -1
+            MainTable.Rows(MainRowIndex)(COL_COMP) = 0
+            MainTable.Rows(MainRowIndex)(COL_REC) = 0
+            MainTable.Rows(MainRowIndex)(COL_CLSMARK) = -1
         End If
 
         ' Statusbar, and GRADE is > 0
@@ -1115,7 +1116,7 @@ Public Class MelteTec
             Dim numCrs As Integer = MyDataSet.Tables(0).Rows.Count
             ' Static, so it keeps the count of courses with records between calls; -1 marks that
             ' no count has been taken yet.
-            Static SavednumberBack As Integer = -1
+            Static SavedNumCrs As Integer = -1
             For i = 0 To numCrs - 1
                 If MyDataSet.Tables(0).Rows(i)(COL_REC) = 0 Then
                     ' If course has no records
@@ -1123,9 +1124,9 @@ Public Class MelteTec
                 End If
             Next
 
-            If SavednumberBack = -1 Then
+            If SavedNumCrs = -1 Then
                 ' Get back original number of courses
-                SavednumberBack = numCrs
+                SavedNumCrs = numCrs
             End If
 
             If numCrs > 0 Then
@@ -1140,10 +1141,10 @@ Public Class MelteTec
                 If myMark = -1 Then myMark = 0
                 ' A larger count than last time means the shown average covered one course fewer,
                 ' so it is re-scaled by numCrs - 1 before adding this course's change.
-                If SavednumberBack < numCrs Then
+                If SavedNumCrs < numCrs Then
                     Newavg = (Lastavg * (numCrs - 1) + (Avg - myMark)) / numCrs
-                ElseIf SavednumberBack > numCrs Then
-                    Newavg = (Lastavg * SavednumberBack + (Avg - myMark)) / numCrs
+                ElseIf SavedNumCrs > numCrs Then
+                    Newavg = (Lastavg * SavedNumCrs + (Avg - myMark)) / numCrs
                 Else
                     ' With an unchanged course count, only this course's change is spread over all
                     ' courses. Example: shown 75 over 4 courses, this course goes from 70 to 78,
@@ -1165,7 +1166,7 @@ Public Class MelteTec
                 CAvgMark = 0
                 CMark = 0
             End If
-            SavednumberBack = numCrs
+            SavedNumCrs = numCrs
         Else
             LblStatus.Text = "Average Mark: N/A             "
             CWt = 0
